@@ -1,0 +1,110 @@
+Imports System.Net
+Imports System.Threading
+
+Public Class CheckInternetConnection
+    Implements IDisposable
+
+    Private _TimeX As System.Windows.Forms.Timer
+    Private _pingURL As Thread
+    Private _IPhost As String = "www.google.com"
+    Private _PingResult As Boolean = False
+
+    Private _Stopped As Boolean = False
+    Public Event _ConnectionStatus(ByVal Status As Boolean)
+
+    Public Sub New()
+        _pingURL = New Thread(AddressOf PingInternetConnection)
+        _pingURL.Priority = ThreadPriority.Lowest
+        AddHandler _ConnectionStatus, AddressOf ConnectionStatus
+    End Sub
+    Public Sub New(ByVal IPHOST As String)
+        Me.New()
+        _IPhost = IPHOST
+    End Sub
+
+    Public Sub StartMonitoring()
+
+        If Not _pingURL.IsAlive Then
+            _pingURL.Start()
+            _Stopped = False
+
+        End If
+
+    End Sub
+
+    Public Sub StopMonitoring()
+
+        If _pingURL.IsAlive Then
+            _Stopped = True
+            _pingURL.Abort()
+        End If
+
+    End Sub
+
+    Public Sub PingInternetConnection()
+        ' A failed DNS lookup or ping must not end the worker, so errors carry on at the next
+        ' statement.
+        On Error Resume Next
+        Dim Ping As Net.NetworkInformation.Ping
+
+        While True
+            Ping = New Net.NetworkInformation.Ping
+            ' A 100 ms pause gives about ten checks a second.
+            Thread.Sleep(100)
+
+            ' Without any network connection, DNS and ping are skipped and offline is reported.
+            If My.Computer.Network.IsAvailable Then
+                If Ping.Send(Dns.GetHostEntry(_IPhost).HostName).Status = System.Net.NetworkInformation.IPStatus.Success Then
+                    _PingResult = True
+
+                Else
+                    _PingResult = False
+                End If
+            Else
+                _PingResult = False
+            End If
+
+            ' The loop never ends on its own, so it disposes the ping and unhooks the handler once
+            ' an abort has been requested.
+            If _pingURL.ThreadState = Threading.ThreadState.AbortRequested Then
+
+                Ping.Dispose()
+                RemoveHandler _ConnectionStatus, AddressOf ConnectionStatus
+                Exit While
+            End If
+
+
+            ' Raised on the worker thread, not the UI thread, so Windows Forms handlers must
+            ' marshal with Invoke before touching controls.
+            RaiseEvent _ConnectionStatus(_PingResult)
+        End While
+
+    End Sub
+
+    Public Sub ConnectionStatus(ByVal Status As Boolean)
+
+    End Sub
+
+#Region "IDisposable Support"
+    Private disposedValue As Boolean = False        ' To detect redundant calls
+
+    ' IDisposable
+    Protected Overridable Sub Dispose(ByVal disposing As Boolean)
+        If Not Me.disposedValue Then
+            If disposing Then
+            End If
+
+            _pingURL.Abort()
+        End If
+        Me.disposedValue = True
+    End Sub
+
+    ' This code added by Visual Basic to correctly implement the disposable pattern.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ' Do not change this code.  Put cleanup code in Dispose(ByVal disposing As Boolean) above.
+        Dispose(True)
+        GC.SuppressFinalize(Me)
+    End Sub
+#End Region
+
+End Class
