@@ -14,12 +14,6 @@ Public Class Form2
     Private _checkInternetConnection As CheckInternetConnection
     Private _IsInternetConnected As Boolean = True
     Private _DownTimeStart As DateTime
-    Private Declare Auto Function GetPrivateProfileString Lib "kernel32" (ByVal lpAppName As String, _
-    ByVal lpKeyName As String, _
-    ByVal lpDefault As String, _
-    ByVal lpReturnedString As System.Text.StringBuilder, _
-    ByVal nSize As Integer, _
-    ByVal lpFileName As String) As Integer
 
     Private Function Send_Login(Username As String, Password As String) As String
 

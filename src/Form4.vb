@@ -48,7 +48,7 @@ Public Class Form4
     End Sub
 
     Private Sub NewConnectionToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Form5.Show()
+        Form2.Show()
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click
