@@ -38,6 +38,7 @@ Public Class Form2
         cookieJar.Add(response.Cookies)
         Dim reader As New StreamReader(response.GetResponseStream)
         Dim output As String = reader.ReadToEnd
+        response.Close()
         Return output
 
     End Function

@@ -101,6 +101,7 @@ Public Class Form4
             Dim postreqreader As New IO.StreamReader(postresponse.GetResponseStream())
 
             res = postreqreader.ReadToEnd
+            postresponse.Close()
             Label11.Text = Label11.Text + " : " + res
         Catch expObj As Exception
             Label11.Text = Label11.Text + " : Fail to connect"

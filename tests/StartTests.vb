@@ -14,12 +14,11 @@ Public Class StartTests
                                          fields = {f.TextBox_Username_Kilang.Text, f.TextBox_Password_Kilang.Text, f.TextBox_DBType.Text, f.TextBox_hostName.Text, f.TextBox_userName.Text, f.TextBox_password.Text, f.TextBox_dbName.Text}
                                          shown.Close()
                                      End Sub
-        AddHandler System.Windows.Forms.Application.Idle, onIdle
-        Try
-            WindowsApplication1.My.MyProject.Application.Run(New String() {})
-        Finally
-            RemoveHandler System.Windows.Forms.Application.Idle, onIdle
-        End Try
+        OnOwnThread(Sub()
+                        AddHandler System.Windows.Forms.Application.Idle, onIdle
+                        WindowsApplication1.My.MyProject.Application.Run(New String() {})
+                        RemoveHandler System.Windows.Forms.Application.Idle, onIdle
+                    End Sub)
         Assert.IsType(Of WindowsApplication1.Form2)(shown)
         Assert.Equal({"mill7", "pw7", "2 - MSSQL (Microsoft)", "dbhost", "reader", "secret", "plant"}, fields)
     End Sub
