@@ -114,10 +114,6 @@ Public Class Form2
 
         Dim connectStr As String
 
-        _checkInternetConnection = New CheckInternetConnection()
-        _checkInternetConnection.StartMonitoring()
-        AddHandler _checkInternetConnection._ConnectionStatus, AddressOf ConnectionStatus
-
 
         If TextBox_Username_Kilang.Text = "" Then
             MsgBox("Factory Username empty!!")

@@ -52,7 +52,7 @@ Public Class Form4
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click
-        System.Windows.Forms.Application.Exit()
+        Me.Close()
     End Sub
 
     Private Sub Form4_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
@@ -60,6 +60,8 @@ Public Class Form4
         ' checked.
         Form4.CheckForIllegalCrossThreadCalls = False
         _checkInternetConnection = New CheckInternetConnection()
+        _checkInternetConnection.StartMonitoring()
+        AddHandler _checkInternetConnection._ConnectionStatus, AddressOf ConnectionStatus
         ' Nothing is sent until START enables the timer.
         Timer1.Enabled = False
     End Sub

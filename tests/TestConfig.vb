@@ -64,8 +64,9 @@ Module TestConfig
         Return condition()
     End Function
 
-    ' Runs a test on a thread of its own, then exits the forms as File > Exit does: Application.Exit
-    ' ends every later message loop of its thread, and default form instances are per thread.
+    ' Runs a test on a thread of its own, then closes its windows as a user does, the last one first.
+    ' Application.Exit, which the forms call on closing, ends every later message loop of its
+    ' thread, and default form instances are per thread.
     Sub OnOwnThread(body As Action)
         Dim failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
         Dim thread As New Threading.Thread(Sub()
@@ -74,13 +75,32 @@ Module TestConfig
                                                Catch ex As Exception
                                                    failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
                                                Finally
-                                                   Application.Exit()
+                                                   For Each form As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                                                       If Not form.IsDisposed Then form.Close()
+                                                   Next
                                                End Try
                                            End Sub)
         thread.SetApartmentState(Threading.ApartmentState.STA)
         thread.Start()
         thread.Join()
         If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    ' The monitor that a window started, and its worker thread.
+    Function MonitorOf(form As Form) As WindowsApplication1.CheckInternetConnection
+        Return CType(form.GetType().GetField("_checkInternetConnection", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), WindowsApplication1.CheckInternetConnection)
+    End Function
+
+    Function ThreadOf(monitor As WindowsApplication1.CheckInternetConnection) As Threading.Thread
+        Return CType(GetType(WindowsApplication1.CheckInternetConnection).GetField("_pingURL", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(monitor), Threading.Thread)
+    End Function
+
+    ' Stops the monitor's own pings, then raises its status event with the given status.
+    Sub Report(monitor As WindowsApplication1.CheckInternetConnection, status As Boolean)
+        monitor.StopMonitoring()
+        ThreadOf(monitor).Join()
+        Dim handlers = CType(GetType(WindowsApplication1.CheckInternetConnection).GetField("_ConnectionStatusEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(monitor), [Delegate])
+        handlers.DynamicInvoke(status)
     End Sub
 
     ' Shows Form2 as the program starts it and presses Connect, returning the messages shown.
