@@ -21,9 +21,12 @@ Public Class SendTests
     <Fact>
     Public Sub StartSendsLogsAndDeletesEachRow()
         OnForm4(Sub(form)
+            Insert("'S1'", "'2026-12-15'", "'08:28:00'", 4)
+            Insert("'S1'", "'2026-12-15'", "'08:29:00'", 4)
             Dim id = Insert("'S1'", "'2026-12-15'", "'08:30:00'", 4)
             form.Button1.PerformClick()
             Assert.True(WaitFor(Function() CLng(Sql("SELECT COUNT(*) FROM reading")) = 0))
+            Assert.Equal(3L, CLng(Sql("SELECT COUNT(*) FROM reading_log WHERE log_error LIKE 'stored reading %'")))
             Assert.Equal("stored reading " & id.ToString(), Sql("SELECT log_error FROM reading_log WHERE reading_id = " & id.ToString() & " AND so2 = '4' AND read_date = '2026-12-15'"))
             Assert.Equal(Date.Now.ToString("dd MM yyyy"), form.Label9.Text)
             Assert.Equal("Insert (" & id.ToString() & ") = 1, delete = 1", form.Label_debug.Text)
