@@ -7,12 +7,14 @@ Module Notepad
         Dim fileName As String = String.Join(" ", args)
         ' Mono's Process.Start drops the backslash of "folder\config.ini"; restore the separator
         ' after the longest folder that exists.
-        For i As Integer = fileName.Length - 1 To 1 Step -1
-            If File.Exists(fileName) Then Exit For
-            If Directory.Exists(fileName.Substring(0, i)) AndAlso File.Exists(Path.Combine(fileName.Substring(0, i), fileName.Substring(i))) Then
-                fileName = Path.Combine(fileName.Substring(0, i), fileName.Substring(i))
-            End If
-        Next
+        If Not File.Exists(fileName) Then
+            For i As Integer = fileName.Length - 1 To 1 Step -1
+                If Directory.Exists(fileName.Substring(0, i)) AndAlso File.Exists(Path.Combine(fileName.Substring(0, i), fileName.Substring(i))) Then
+                    fileName = Path.Combine(fileName.Substring(0, i), fileName.Substring(i))
+                    Exit For
+                End If
+            Next
+        End If
         Dim form As New Form With {.Text = Path.GetFileName(fileName) & " - Notepad", .Width = 500, .Height = 400}
         form.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .Text = File.ReadAllText(fileName)})
         Application.Run(form)
