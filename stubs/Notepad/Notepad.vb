@@ -9,8 +9,10 @@ Module Notepad
         ' after the longest folder that exists.
         If Not File.Exists(fileName) Then
             For i As Integer = fileName.Length - 1 To 1 Step -1
-                If Directory.Exists(fileName.Substring(0, i)) AndAlso File.Exists(Path.Combine(fileName.Substring(0, i), fileName.Substring(i))) Then
-                    fileName = Path.Combine(fileName.Substring(0, i), fileName.Substring(i))
+                Dim folder As String = fileName.Substring(0, i)
+                Dim candidate As String = Path.Combine(folder, fileName.Substring(i))
+                If Directory.Exists(folder) AndAlso File.Exists(candidate) Then
+                    fileName = candidate
                     Exit For
                 End If
             Next
