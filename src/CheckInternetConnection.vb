@@ -15,6 +15,7 @@ Public Class CheckInternetConnection
     Public Sub New()
         _pingURL = New Thread(AddressOf PingInternetConnection)
         _pingURL.Priority = ThreadPriority.Lowest
+        _pingURL.IsBackground = True
         AddHandler _ConnectionStatus, AddressOf ConnectionStatus
     End Sub
     Public Sub New(ByVal IPHOST As String)
@@ -25,6 +26,8 @@ Public Class CheckInternetConnection
     Public Sub StartMonitoring()
 
         If Not _pingURL.IsAlive Then
+            ' A thread runs once, so a monitor that has been stopped starts on a new one.
+            If _pingURL.ThreadState <> Threading.ThreadState.Unstarted Then _pingURL = New Thread(AddressOf PingInternetConnection) With {.Priority = ThreadPriority.Lowest, .IsBackground = True}
             _pingURL.Start()
             _Stopped = False
 
@@ -46,6 +49,7 @@ Public Class CheckInternetConnection
         ' statement.
         On Error Resume Next
         Dim Ping As Net.NetworkInformation.Ping
+        Dim Status As Net.NetworkInformation.IPStatus
 
         While True
             Ping = New Net.NetworkInformation.Ping
@@ -54,7 +58,10 @@ Public Class CheckInternetConnection
 
             ' Without any network connection, DNS and ping are skipped and offline is reported.
             If My.Computer.Network.IsAvailable Then
-                If Ping.Send(Dns.GetHostEntry(_IPhost).HostName).Status = System.Net.NetworkInformation.IPStatus.Success Then
+                ' A lookup or ping that fails leaves the status Unknown, which reports offline.
+                Status = Net.NetworkInformation.IPStatus.Unknown
+                Status = Ping.Send(Dns.GetHostEntry(_IPhost).HostName).Status
+                If Status = System.Net.NetworkInformation.IPStatus.Success Then
                     _PingResult = True
 
                 Else
@@ -65,8 +72,8 @@ Public Class CheckInternetConnection
             End If
 
             ' The loop never ends on its own, so it disposes the ping and unhooks the handler once
-            ' an abort has been requested.
-            If _pingURL.ThreadState = Threading.ThreadState.AbortRequested Then
+            ' an abort has been requested (the state also holds Background).
+            If (_pingURL.ThreadState And Threading.ThreadState.AbortRequested) = Threading.ThreadState.AbortRequested Then
 
                 Ping.Dispose()
                 RemoveHandler _ConnectionStatus, AddressOf ConnectionStatus
@@ -77,6 +84,7 @@ Public Class CheckInternetConnection
             ' Raised on the worker thread, not the UI thread, so Windows Forms handlers must
             ' marshal with Invoke before touching controls.
             RaiseEvent _ConnectionStatus(_PingResult)
+            Ping.Dispose()
         End While
 
     End Sub

@@ -32,6 +32,21 @@ Public Class InternetStatusTests
     End Sub
 
     <Fact>
+    Public Sub AFailedLookupReportsOfflineAndAStoppedMonitorStartsAgain()
+        Dim monitor As New WindowsApplication1.CheckInternetConnection("nothing.invalid")
+        Dim statuses As New Concurrent.ConcurrentQueue(Of Boolean)
+        AddHandler monitor._ConnectionStatus, AddressOf statuses.Enqueue
+        monitor.StartMonitoring()
+        Assert.True(ThreadOf(monitor).IsBackground)
+        monitor.StopMonitoring()
+        Assert.True(ThreadOf(monitor).Join(5000))
+        monitor.StartMonitoring()
+        Assert.True(WaitFor(Function() statuses.Count > 0))
+        Assert.DoesNotContain(True, statuses)
+        monitor.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub CancelStopsTheMonitor()
         Dim monitor As Threading.Thread = Nothing
         OnOwnThread(Sub()
