@@ -123,7 +123,7 @@ Public Class Form4
         Dim res As String = ""
 
         '-- CHECK reading TABLE AND SEND DATA TO ONLINE SERVER --
-        Dim mySelectQuery As String = "SELECT * FROM reading ORDER BY READING_ID LIMIT 20;"
+        Dim mySelectQuery As String = "SELECT * FROM reading WHERE stack_id <> '' AND read_date > '0000-00-00' AND read_time IS NOT NULL ORDER BY READING_ID LIMIT 20;"
         Dim myReader As MySqlDataReader
         Dim myDA As New MySqlDataAdapter
         Dim myCommand As New MySqlCommand
@@ -134,136 +134,140 @@ Public Class Form4
 
         myReader = myCommand.ExecuteReader
 
-        While myReader.Read
-            ' Rows missing any of these four fields are skipped and never deleted, so they are
-            ' read again on every tick and still count toward the 20-row limit.
-            If myReader("reading_id").ToString <> "" And myReader("stack_id").ToString <> "" And myReader("read_date").ToString <> "" And myReader("read_time").ToString <> "" Then
+        Try
+            While myReader.Read
+                ' Rows missing any of these four fields are skipped and never deleted; the query leaves
+                ' them out, and rows with a zero date, which can't be read, so they don't fill the
+                ' 20-row limit.
+                If myReader("reading_id").ToString <> "" And myReader("stack_id").ToString <> "" And myReader("read_date").ToString <> "" And myReader("read_time").ToString <> "" Then
 
-                readingid = myReader("reading_id").ToString
-                factoryid = myReader("factory_id").ToString
-                stackid = myReader("stack_id").ToString
-                readdate = myReader("read_date").ToString
-                ' Convert.ToDateTime parses with the current culture and throws if the value is
-                ' not a date. The date is sent and logged as yyyy-MM-dd.
-                readdate = Convert.ToDateTime(readdate).ToString("yyyy-MM-dd")
-                readtime = myReader("read_time").ToString
+                    readingid = myReader("reading_id").ToString
+                    factoryid = myReader("factory_id").ToString
+                    stackid = myReader("stack_id").ToString
+                    readdate = myReader("read_date").ToString
+                    ' Convert.ToDateTime parses with the current culture and throws if the value is
+                    ' not a date. The date is sent and logged as yyyy-MM-dd.
+                    readdate = Convert.ToDateTime(readdate).ToString("yyyy-MM-dd")
+                    readtime = myReader("read_time").ToString
 
 
-                total_pm = myReader("total_pm").ToString
-                'data checking (empty data should not pass to online server)
-                If (myReader("total_pm").ToString = "0") Then
-                    total_pm = ""
+                    total_pm = myReader("total_pm").ToString
+                    'data checking (empty data should not pass to online server)
+                    If (myReader("total_pm").ToString = "0") Then
+                        total_pm = ""
+                    End If
+
+                    total_pm = myReader("total_pm").ToString
+                    'data checking (empty data should not pass to online server)
+                    If (myReader("total_pm").ToString = "0") Then
+                        total_pm = ""
+                    End If
+
+                    so2 = myReader("so2").ToString
+                    If (myReader("so2").ToString = "0") Then
+                        so2 = ""
+                    End If
+
+                    no2 = myReader("no2").ToString
+                    If (myReader("no2").ToString = "0") Then
+                        no2 = ""
+                    End If
+
+                    hcl = myReader("hcl").ToString
+                    If (myReader("hcl").ToString = "0") Then
+                        hcl = ""
+                    End If
+
+                    hf = myReader("hf").ToString
+                    If (myReader("hf").ToString = "0") Then
+                        hf = ""
+                    End If
+
+                    co = myReader("co").ToString
+                    If (myReader("co").ToString = "0") Then
+                        co = ""
+                    End If
+
+                    co2 = myReader("co2").ToString
+                    If (myReader("co2").ToString = "0") Then
+                        co2 = ""
+                    End If
+
+                    o2 = myReader("o2").ToString
+                    If (myReader("o2").ToString = "0") Then
+                        o2 = ""
+                    End If
+
+                    nmvoc = myReader("nmvoc").ToString
+                    If (myReader("nmvoc").ToString = "0") Then
+                        nmvoc = ""
+                    End If
+
+                    opacity = myReader("opacity").ToString
+                    If (myReader("opacity").ToString = "0") Then
+                        opacity = ""
+                    End If
+
+                    ' The field order is fixed and the server reads fields by position. Always 15
+                    ' fields and 14 pipes; a reading blanked from "0" leaves two adjacent pipes, as in
+                    ' "7|2|...||...".
+                    all = readingid + "|" + stackid + "|" + readdate + "|" + readtime + "|" + total_pm + "|" + so2 + "|" + no2 + "|" + hcl + "|" + hf + "|" + co + "|" + co2 + "|" + o2 + "|" + nmvoc + "|" + opacity + "|" + factoryid
+                    ' Each character becomes one ASCII byte, and any non-ASCII character becomes "?".
+                    ' Base64 turns every 3 bytes into 4 characters, so a 30-byte record becomes 40
+                    ' characters.
+                    MsgtoByte = System.Text.Encoding.ASCII.GetBytes(all)
+                    encode = Convert.ToBase64String(MsgtoByte)
+
+                    res = Send_Data(encode)
+
+                    'check data upload status
+                    If res = "Fail to connect" Then
+                        Label_debug.Text = "Fail to connect"
+                        Exit While
+                    End If
+
+                    ' This uses the second connection because myReader still holds the first one open,
+                    ' and Connector/NET allows only one open reader per connection.
+                    Using com As MySqlCommand = Form2.SQLConnection2.CreateCommand()
+                        'insert to log database
+                        com.CommandText = "INSERT INTO reading_log (reading_id, factory_id, stack_id, read_date, read_time, so2, no2, co, co2, hcl, hf, o2, nmvoc, total_pm, opacity, log_timeCreated, log_error) " + _
+                        " VALUES (@reading_id, @factory_id, @stack_id, @read_date, @read_time, @so2, @no2, @co, @co2, @hcl, @hf, @o2, @nmvoc, @total_pm, @opacity, Now(), @log_error);"
+                        com.Parameters.AddWithValue("@reading_id", readingid)
+                        com.Parameters.AddWithValue("@factory_id", myReader("factory_id").ToString)
+                        com.Parameters.AddWithValue("@stack_id", stackid)
+                        com.Parameters.AddWithValue("@read_date", readdate)
+                        com.Parameters.AddWithValue("@read_time", readtime)
+                        com.Parameters.AddWithValue("@so2", so2)
+                        com.Parameters.AddWithValue("@no2", no2)
+                        com.Parameters.AddWithValue("@co", co)
+                        com.Parameters.AddWithValue("@co2", co2)
+                        com.Parameters.AddWithValue("@hcl", hcl)
+                        com.Parameters.AddWithValue("@hf", hf)
+                        com.Parameters.AddWithValue("@o2", o2)
+                        com.Parameters.AddWithValue("@nmvoc", nmvoc)
+                        com.Parameters.AddWithValue("@total_pm", total_pm)
+                        com.Parameters.AddWithValue("@opacity", opacity)
+                        ' Whatever the server replied is stored here. Any reply other than "Fail to
+                        ' connect" counts as sent, and the row is deleted next.
+                        com.Parameters.AddWithValue("@log_error", res)
+                        Dim rowsAffected As Integer = com.ExecuteNonQuery()
+
+                        'delete data from reading table
+                        com.Parameters.Clear()
+                        com.CommandText = "DELETE FROM reading WHERE reading_id = @reading_id;"
+                        com.Parameters.AddWithValue("@reading_id", readingid)
+                        Dim del As Integer = com.ExecuteNonQuery()
+                        Label_debug.Text = "Insert (" + readingid + ") = " + CType(rowsAffected, String) + ", delete = " + CType(del, String)
+                    End Using
+
+                    Label11.Text = myReader("read_date").ToString + " " + myReader("read_time").ToString + " - " + res
                 End If
+            End While
 
-                total_pm = myReader("total_pm").ToString
-                'data checking (empty data should not pass to online server)
-                If (myReader("total_pm").ToString = "0") Then
-                    total_pm = ""
-                End If
-
-                so2 = myReader("so2").ToString
-                If (myReader("so2").ToString = "0") Then
-                    so2 = ""
-                End If
-
-                no2 = myReader("no2").ToString
-                If (myReader("no2").ToString = "0") Then
-                    no2 = ""
-                End If
-
-                hcl = myReader("hcl").ToString
-                If (myReader("hcl").ToString = "0") Then
-                    hcl = ""
-                End If
-
-                hf = myReader("hf").ToString
-                If (myReader("hf").ToString = "0") Then
-                    hf = ""
-                End If
-
-                co = myReader("co").ToString
-                If (myReader("co").ToString = "0") Then
-                    co = ""
-                End If
-
-                co2 = myReader("co2").ToString
-                If (myReader("co2").ToString = "0") Then
-                    co2 = ""
-                End If
-
-                o2 = myReader("o2").ToString
-                If (myReader("o2").ToString = "0") Then
-                    o2 = ""
-                End If
-
-                nmvoc = myReader("nmvoc").ToString
-                If (myReader("nmvoc").ToString = "0") Then
-                    nmvoc = ""
-                End If
-
-                opacity = myReader("opacity").ToString
-                If (myReader("opacity").ToString = "0") Then
-                    opacity = ""
-                End If
-
-                ' The field order is fixed and the server reads fields by position. Always 15
-                ' fields and 14 pipes; a reading blanked from "0" leaves two adjacent pipes, as in
-                ' "7|2|...||...".
-                all = readingid + "|" + stackid + "|" + readdate + "|" + readtime + "|" + total_pm + "|" + so2 + "|" + no2 + "|" + hcl + "|" + hf + "|" + co + "|" + co2 + "|" + o2 + "|" + nmvoc + "|" + opacity + "|" + factoryid
-                ' Each character becomes one ASCII byte, and any non-ASCII character becomes "?".
-                ' Base64 turns every 3 bytes into 4 characters, so a 30-byte record becomes 40
-                ' characters.
-                MsgtoByte = System.Text.Encoding.ASCII.GetBytes(all)
-                encode = Convert.ToBase64String(MsgtoByte)
-
-                res = Send_Data(encode)
-
-                'check data upload status
-                If res = "Fail to connect" Then
-                    Label_debug.Text = "Fail to connect"
-                    Exit While
-                End If
-
-                ' This uses the second connection because myReader still holds the first one open,
-                ' and Connector/NET allows only one open reader per connection.
-                Using com As MySqlCommand = Form2.SQLConnection2.CreateCommand()
-                    'insert to log database
-                    com.CommandText = "INSERT INTO reading_log (reading_id, factory_id, stack_id, read_date, read_time, so2, no2, co, co2, hcl, hf, o2, nmvoc, total_pm, opacity, log_timeCreated, log_error) " + _
-                    " VALUES (@reading_id, @factory_id, @stack_id, @read_date, @read_time, @so2, @no2, @co, @co2, @hcl, @hf, @o2, @nmvoc, @total_pm, @opacity, Now(), @log_error);"
-                    com.Parameters.AddWithValue("@reading_id", readingid)
-                    com.Parameters.AddWithValue("@factory_id", myReader("factory_id").ToString)
-                    com.Parameters.AddWithValue("@stack_id", stackid)
-                    com.Parameters.AddWithValue("@read_date", readdate)
-                    com.Parameters.AddWithValue("@read_time", readtime)
-                    com.Parameters.AddWithValue("@so2", so2)
-                    com.Parameters.AddWithValue("@no2", no2)
-                    com.Parameters.AddWithValue("@co", co)
-                    com.Parameters.AddWithValue("@co2", co2)
-                    com.Parameters.AddWithValue("@hcl", hcl)
-                    com.Parameters.AddWithValue("@hf", hf)
-                    com.Parameters.AddWithValue("@o2", o2)
-                    com.Parameters.AddWithValue("@nmvoc", nmvoc)
-                    com.Parameters.AddWithValue("@total_pm", total_pm)
-                    com.Parameters.AddWithValue("@opacity", opacity)
-                    ' Whatever the server replied is stored here. Any reply other than "Fail to
-                    ' connect" counts as sent, and the row is deleted next.
-                    com.Parameters.AddWithValue("@log_error", res)
-                    Dim rowsAffected As Integer = com.ExecuteNonQuery()
-
-                    'delete data from reading table
-                    com.Parameters.Clear()
-                    com.CommandText = "DELETE FROM reading WHERE reading_id = @reading_id;"
-                    com.Parameters.AddWithValue("@reading_id", readingid)
-                    Dim del As Integer = com.ExecuteNonQuery()
-                    Label_debug.Text = "Insert (" + readingid + ") = " + CType(rowsAffected, String) + ", delete = " + CType(del, String)
-                End Using
-
-                Label11.Text = myReader("read_date").ToString + " " + myReader("read_time").ToString + " - " + res
-            End If
-        End While
-
-        ' ** CLOSE MYREADER **
-        myReader.Close()
+        Finally
+            ' ** CLOSE MYREADER **
+            myReader.Close()
+        End Try
     End Sub
 
     ''' <summary>

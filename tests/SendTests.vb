@@ -38,15 +38,19 @@ Public Class SendTests
     <Fact>
     Public Sub ZeroIsSentBlankAndRowsMissingAFieldStay()
         OnForm4(Sub(form)
+            ' More rows missing a field than one tick reads come first.
+            For i As Integer = 1 To 7
+                Insert("NULL", "'2026-12-15'", "'08:31:00'", 1)
+                Insert("'S2'", "NULL", "'08:32:00'", 1)
+                Insert("'S3'", "'2026-12-15'", "NULL", 1)
+                Insert("'S4'", "'0000-00-00'", "'08:33:00'", 1)
+            Next
             Dim zero = Insert("'S1'", "'2026-12-15'", "'08:30:00'", 0)
-            Insert("NULL", "'2026-12-15'", "'08:31:00'", 1)
-            Insert("'S2'", "NULL", "'08:32:00'", 1)
-            Insert("'S3'", "'2026-12-15'", "NULL", 1)
             form.Button1.PerformClick()
             Assert.True(WaitFor(Function() CLng(Sql("SELECT COUNT(*) FROM reading_log")) = 1))
             Assert.Equal("", Sql("SELECT so2 FROM reading_log WHERE reading_id = " & zero.ToString()))
             form.Button2.PerformClick()
-            Assert.Equal(3L, CLng(Sql("SELECT COUNT(*) FROM reading")))
+            Assert.Equal(28L, CLng(Sql("SELECT COUNT(*) FROM reading")))
             Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM reading_log")))
         End Sub)
     End Sub
@@ -67,6 +71,22 @@ Public Class SendTests
             End Try
             Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM reading")))
             Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM reading_log")))
+        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARowThatFailsLeavesLaterTicksSending()
+        OnForm4(Sub(form)
+            ' Mono's timer stops for good once a tick throws, so the test ticks as Windows' timer
+            ' goes on doing.
+            Dim tick As Action = Sub() GetType(WindowsApplication1.Form4).GetMethod("Timer1_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {form.Timer1, EventArgs.Empty})
+            Insert("'S1'", "'2026-12-15'", "'08:31:00'", 4)
+            ' The database drops the idle log connection, so the insert fails.
+            Forms.Form2.SQLConnection2.Close()
+            Assert.IsType(Of InvalidOperationException)(Assert.Throws(Of Reflection.TargetInvocationException)(tick).InnerException)
+            Forms.Form2.SQLConnection2.Open()
+            tick()
+            Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM reading")))
         End Sub)
     End Sub
 
