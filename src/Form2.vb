@@ -21,7 +21,7 @@ Public Class Form2
         Dim cookieJar As New CookieContainer
         Dim encoding As New UTF8Encoding
         Dim PostData As Byte() = encoding.GetBytes(Sgn64)
-        Dim request As HttpWebRequest = DirectCast(WebRequest.Create("http://iremote.example/process/p_pool_data.php?sgn=" & Sgn64), HttpWebRequest)
+        Dim request As HttpWebRequest = DirectCast(WebRequest.Create("http://iremote.example/process/p_pool_data.php?sgn=" & Uri.EscapeDataString(Sgn64)), HttpWebRequest)
         request.Method = "POST"
         request.KeepAlive = True
         request.CookieContainer = cookieJar

@@ -77,7 +77,7 @@ Public Class Form4
         Dim logincookie As New System.Net.CookieContainer
         Dim encoding As New System.Text.UTF8Encoding
         Dim byteData() As Byte = encoding.GetBytes(postData)
-        Dim postReq As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create("http://telemetry.example/process/p_pool_data.php?xyz=" + param)
+        Dim postReq As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create("http://telemetry.example/process/p_pool_data.php?xyz=" + System.Uri.EscapeDataString(param))
 
         postReq.Method = "POST"
         postReq.KeepAlive = True

@@ -14,6 +14,14 @@ Public Class ConnectTests
     End Sub
 
     <Fact>
+    Public Sub ALoginWhoseBase64HoldsAPlusLogsIn()
+        OnOwnThread(Sub()
+                        Assert.Equal({"Successfully connected"}, Connect("username=factory02", "password=pass~word"))
+                        Assert.Equal("F002", Forms.Form4.Label_FactoryID.Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub WrongFactoryPasswordKeepsForm2()
         OnOwnThread(Sub()
                         Assert.Equal({"Factory username and password is incorrect. Please check your username and password"}, Connect("password=wrong"))

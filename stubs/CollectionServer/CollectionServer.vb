@@ -88,10 +88,10 @@ Module CollectionServer
         Return "stored reading " & fields(0)
     End Function
 
-    ' The raw value of a query parameter: a "+" stays a "+".
+    ' The value of a query parameter, decoded as a web server decodes it: a "+" becomes a space.
     Private Function Query(ByVal url As String, ByVal name As String) As String
         For Each pair As String In url.Substring(url.IndexOf("?") + 1).Split("&"c)
-            If pair.StartsWith(name & "=") Then Return pair.Substring(name.Length + 1)
+            If pair.StartsWith(name & "=") Then Return WebUtility.UrlDecode(pair.Substring(name.Length + 1))
         Next
         Return Nothing
     End Function
