@@ -134,7 +134,7 @@ Public Class Form2
             MsgBox("Database Name empty!!")
 
         Else
-            connectStr = "Server='" & TextBox_hostName.Text & "';User Id= '" & TextBox_userName.Text & "';Password='" & TextBox_password.Text & "';Database='" & TextBox_dbName.Text & "'"
+            connectStr = (New MySqlConnectionStringBuilder With {.Server = TextBox_hostName.Text, .UserID = TextBox_userName.Text, .Password = TextBox_password.Text, .Database = TextBox_dbName.Text}).ConnectionString
             Form4.Label_FactoryNo.Text = "Factory No. : " & TextBox_Username_Kilang.Text
             Me.SQLConnection.ConnectionString = connectStr
             Me.SQLConnection2.ConnectionString = connectStr
@@ -168,6 +168,7 @@ Public Class Form2
                 End If
 
             Catch ex As Exception
+                SQLConnection.Close()
                 MsgBox("Fail to connect" & ex.Message)
             End Try
         End If
