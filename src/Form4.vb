@@ -136,8 +136,8 @@ Public Class Form4
 
         Try
             While myReader.Read
-                ' Rows missing any of these four fields are skipped and never deleted; the query leaves
-                ' them out, and rows with a zero date, which can't be read, so they don't fill the
+                ' Rows missing any of these four fields are skipped and never deleted. The query leaves
+                ' them out, as it does rows whose zero date can't be read, so they don't fill the
                 ' 20-row limit.
                 If myReader("reading_id").ToString <> "" And myReader("stack_id").ToString <> "" And myReader("read_date").ToString <> "" And myReader("read_time").ToString <> "" Then
 
