@@ -22,7 +22,8 @@ Public Class SendTests
     Public Sub StartSendsLogsAndDeletesEachRow()
         OnForm4(Sub(form)
             Insert("'S1'", "'2026-12-15'", "'08:28:00'", 4)
-            Insert("'S1'", "'2026-12-15'", "'08:29:00'", 4)
+            ' Three "~" in a row give a "+" in the record's Base64, whatever the length of its id.
+            Insert("'S~~~'", "'2026-12-15'", "'08:29:00'", 4)
             Dim id = Insert("'S1'", "'2026-12-15'", "'08:30:00'", 4)
             form.Button1.PerformClick()
             Assert.True(WaitFor(Function() CLng(Sql("SELECT COUNT(*) FROM reading")) = 0))
