@@ -5,7 +5,7 @@ Public Class CheckInternetConnection
     Implements IDisposable
 
     Private _TimeX As System.Windows.Forms.Timer
-    Private _pingURL As Thread
+    Private _pingThread As Thread
     Private _IPhost As String = "www.google.com"
     Private _PingResult As Boolean = False
 
@@ -13,9 +13,9 @@ Public Class CheckInternetConnection
     Public Event _ConnectionStatus(ByVal Status As Boolean)
 
     Public Sub New()
-        _pingURL = New Thread(AddressOf PingInternetConnection)
-        _pingURL.Priority = ThreadPriority.Lowest
-        _pingURL.IsBackground = True
+        _pingThread = New Thread(AddressOf PingInternetConnection)
+        _pingThread.Priority = ThreadPriority.Lowest
+        _pingThread.IsBackground = True
         AddHandler _ConnectionStatus, AddressOf ConnectionStatus
     End Sub
     Public Sub New(ByVal IPHOST As String)
@@ -25,10 +25,10 @@ Public Class CheckInternetConnection
 
     Public Sub StartMonitoring()
 
-        If Not _pingURL.IsAlive Then
+        If Not _pingThread.IsAlive Then
             ' A thread runs once, so a monitor that has been stopped starts on a new one.
-            If _pingURL.ThreadState <> Threading.ThreadState.Unstarted Then _pingURL = New Thread(AddressOf PingInternetConnection) With {.Priority = ThreadPriority.Lowest, .IsBackground = True}
-            _pingURL.Start()
+            If _pingThread.ThreadState <> Threading.ThreadState.Unstarted Then _pingThread = New Thread(AddressOf PingInternetConnection) With {.Priority = ThreadPriority.Lowest, .IsBackground = True}
+            _pingThread.Start()
             _Stopped = False
 
         End If
@@ -37,9 +37,9 @@ Public Class CheckInternetConnection
 
     Public Sub StopMonitoring()
 
-        If _pingURL.IsAlive Then
+        If _pingThread.IsAlive Then
             _Stopped = True
-            _pingURL.Abort()
+            _pingThread.Abort()
         End If
 
     End Sub
@@ -73,7 +73,7 @@ Public Class CheckInternetConnection
 
             ' The loop never ends on its own, so it disposes the ping and unhooks the handler once
             ' an abort has been requested (the state also holds Background).
-            If (_pingURL.ThreadState And Threading.ThreadState.AbortRequested) = Threading.ThreadState.AbortRequested Then
+            If (_pingThread.ThreadState And Threading.ThreadState.AbortRequested) = Threading.ThreadState.AbortRequested Then
 
                 Ping.Dispose()
                 RemoveHandler _ConnectionStatus, AddressOf ConnectionStatus
@@ -102,7 +102,7 @@ Public Class CheckInternetConnection
             If disposing Then
             End If
 
-            _pingURL.Abort()
+            _pingThread.Abort()
         End If
         Me.disposedValue = True
     End Sub

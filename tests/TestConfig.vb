@@ -92,7 +92,7 @@ Module TestConfig
     End Function
 
     Function ThreadOf(monitor As WindowsApplication1.CheckInternetConnection) As Threading.Thread
-        Return CType(GetType(WindowsApplication1.CheckInternetConnection).GetField("_pingURL", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(monitor), Threading.Thread)
+        Return CType(GetType(WindowsApplication1.CheckInternetConnection).GetField("_pingThread", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(monitor), Threading.Thread)
     End Function
 
     ' Stops the monitor's own pings, then raises its status event with the given status.
